@@ -7,11 +7,8 @@ namespace YAYU.config {
     internal sealed class mdlMain {
         [STAThread]
         public static void Main() {
-            // SaveSettings writes into this folder but never creates it.
-            string StgFolder = System.Environment.GetEnvironmentVariable("APPDATA") + "\\YAYU";
-            if (!System.IO.Directory.Exists(StgFolder)) {
-                System.IO.Directory.CreateDirectory(StgFolder);
-            }
+            // SaveSettings writes into this folder but never creates it; an existing one stays.
+            System.IO.Directory.CreateDirectory(System.Environment.GetEnvironmentVariable("APPDATA") + "\\YAYU");
             Application.EnableVisualStyles();
             Application.Run(My.MyProject.Forms.formMain);
         }
