@@ -32,19 +32,22 @@ namespace YAYU.config {
         }
         public static bool RemoveFromExplorerContextMenu(string extension, string text) {
             bool result;
+            Microsoft.Win32.RegistryKey RegKey = null;
+            Microsoft.Win32.RegistryKey RegKey1 = null;
             try {
                 // OpenSubKey returns null when the key is absent, so a missing extension or Shell
                 // key ends in the catch and returns false.
-                Microsoft.Win32.RegistryKey RegKey = Registry.ClassesRoot.OpenSubKey(extension, true);
-                Microsoft.Win32.RegistryKey RegKey1 = RegKey.OpenSubKey("Shell", true);
+                RegKey = Registry.ClassesRoot.OpenSubKey(extension, true);
+                RegKey1 = RegKey.OpenSubKey("Shell", true);
                 RegKey1.DeleteSubKeyTree(text);
-                RegKey1.Close();
-                RegKey.Close();
                 result = true;
             } catch (System.Exception ex) {
                 ProjectData.SetProjectError(ex);
                 result = false;
                 ProjectData.ClearProjectError();
+            } finally {
+                RegKey1?.Close();
+                RegKey?.Close();
             }
             return result;
         }

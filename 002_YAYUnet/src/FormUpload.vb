@@ -7,8 +7,8 @@ Public Class FormUpload
     Private Sub FormUpload_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' An empty command line also equals Nothing here.
         If Command() <> Nothing Then
-            ' The whole command line is stored as the path, including any quotes.
-            StgHT.Add("file", Command)
+            ' A path with spaces arrives in quotes, which are no part of the path.
+            StgHT.Add("file", Replace(Command, """", ""))
             LoadSettings()
         Else
             ' End terminates the program right away without closing the forms.
@@ -181,9 +181,9 @@ Public Class FormUpload
                 FormDone.txtBBThumb.Text = URLs.Item("URLbbThumb")
                 FormDone.txtBBLink.Text = URLs.Item("URLbbLink")
                 FormDone.txtDel.Text = URLs.Item("URLdel")
-                ' When CloseDirect is set, the result window is not shown and the direct link is
-                ' placed on the clipboard instead.
-                If StgHT.Item("CloseDirect") = True And URLs.Item("URLdirect") <> Nothing Then
+                ' When CloseDirect is set and the page held a direct link, the result window is not
+                ' shown and the direct link is placed on the clipboard instead.
+                If StgHT.Item("CloseDirect") = True And URLs.Item("URLdirect") <> "N/A" Then
                     Clipboard.Clear()
                     Clipboard.SetText(URLs.Item("URLdirect"))
                 Else
@@ -227,7 +227,7 @@ Public Class FormUpload
                 FormDone.Show()
             Case Else
                 FormDone.SetStatus(False)
-                FormDone.lblErrorTxt.Text = "Unbekannter Programmfehler 2!"
+                FormDone.lblErrorTxt.Text = "Unbekannter Programmfehler 2!" & If(e.Error Is Nothing, "", vbCrLf & e.Error.Message)
                 FormDone.Show()
         End Select
         ' 0 matches none of the cases above.

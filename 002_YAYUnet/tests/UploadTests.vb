@@ -11,14 +11,15 @@ Public Class UploadTests
         "<span class=""Notice"">BB-Dateilink</span>" & String.Format(Input, "bb-url", "[url=http://host/files/bild.png]bild &quot;1&quot;[/url]") &
         "<span class=""Notice"">L&ouml;schlink</span>" & String.Format(Input, "del_link", "http://host/index.php?del=42")
     Private ReadOnly Forms As YAYU.net.My.MyProject.MyForms = YAYU.net.My.MyProject.Forms
-    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "YAYU " & Path.GetRandomFileName())
     Private Request As String
 
     ''' <summary>
     ''' Runs one upload as FormUpload_Load starts it: the settings file points at a loopback
     ''' listener that answers with the given page (none: no listener, the host is unreachable).
+    ''' Started: YAYUnet.exe runs on its own with the path, which holds a space, as its argument.
     ''' </summary>
-    Private Sub Upload(ByVal page As String, Optional ByVal closeDirect As String = "0")
+    Private Sub Upload(ByVal page As String, Optional ByVal closeDirect As String = "0", Optional ByVal started As Boolean = False)
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim url As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
@@ -48,6 +49,14 @@ Public Class UploadTests
                                 End Sub)
             server.Start()
         End If
+        If started Then
+            Dim yayu As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", String.Format("""{0}"" ""{1}""", GetType(FormUpload).Assembly.Location, StgHT.Item("file"))) With {.UseShellExecute = False})
+            Dim served As Boolean = server.Join(30000)
+            yayu.Kill()
+            Assert.True(served, "Die Datei kam nicht an.")
+            listener.Close()
+            Return
+        End If
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         LoadSettings()
         Assert.EndsWith("bild.png wird hochgeladen...", Forms.FormUpload.lblStatus.Text)
@@ -72,6 +81,8 @@ Public Class UploadTests
         Assert.Equal("N/A", Forms.FormDone.txtBBThumb.Text)
         Assert.Equal("[url=http://host/files/bild.png]bild ""1""[/url]", Forms.FormDone.txtBBLink.Text)
         Assert.Equal("http://host/index.php?del=42", Forms.FormDone.txtDel.Text)
+        Upload(SuccessPage, "0", True)
+        Assert.Contains("filename=""bild.png""", Request)
     End Sub
 
     <Fact>
@@ -92,7 +103,7 @@ Public Class UploadTests
         Assert.Equal("Unbekannter Programmfehler 1!", Forms.FormDone.lblErrorTxt.Text)
         Upload(Nothing)
         Assert.True(Forms.FormDone.Visible)
-        Assert.Equal("Unbekannter Programmfehler 2!", Forms.FormDone.lblErrorTxt.Text)
+        Assert.StartsWith("Unbekannter Programmfehler 2!" & vbCrLf, Forms.FormDone.lblErrorTxt.Text)
     End Sub
 
     <Fact>
