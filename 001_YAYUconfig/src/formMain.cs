@@ -16,7 +16,7 @@ namespace YAYU.config {
             mdlAllerlei.SaveSettings();
         }
         private void btnAddMenu_Click(object sender, EventArgs e) {
-            // FormUpload takes the whole command line as the path, so %1 stays without quotes.
+            // FormUpload takes the whole command line, without its quotes, as the path.
             string command = "\"" + Application.StartupPath + "\\YAYUnet.exe\" %1";
             if (mdlMenue.AddToExplorerContextMenu("*", MenuText, command)) {
                 Interaction.MsgBox("Der Eintrag wurde dem Kontextmenü hinzugefügt.", MsgBoxStyle.Information, "YAYU.config");
