@@ -13,7 +13,7 @@ namespace YAYU.config {
         public static string StgFilePath = System.Environment.GetEnvironmentVariable("APPDATA") + "\\YAYU\\Einstellungen.stg";
         public static void LoadSettings() {
             try {
-                System.Array arrSettings;
+                string[] arrSettings;
                 System.IO.FileStream SettingsStream = new System.IO.FileStream(mdlAllerlei.StgFilePath, System.IO.FileMode.Open);
                 System.IO.StreamReader MyReader = new System.IO.StreamReader(SettingsStream);
                 // Lines must be split on CRLF exactly as SaveSettings writes them: the text value
@@ -23,17 +23,9 @@ namespace YAYU.config {
                 // A file with fewer than three lines, or a non-number on line two or three, throws
                 // partway through, so the controls already filled keep their new values and the
                 // rest stay unchanged.
-                My.MyProject.Forms.formMain.TextBox1.Text = Conversions.ToString(NewLateBinding.LateIndexGet(arrSettings, new object[] {
-                    0
-                }, null));
-                My.MyProject.Forms.formMain.CheckBox1.CheckState =
-                    ((System.Windows.Forms.CheckState)(Conversions.ToInteger(NewLateBinding.LateIndexGet(arrSettings, new object[] {
-                    1
-                }, null))));
-                My.MyProject.Forms.formMain.CheckBox2.CheckState =
-                    ((System.Windows.Forms.CheckState)(Conversions.ToInteger(NewLateBinding.LateIndexGet(arrSettings, new object[] {
-                    2
-                }, null))));
+                My.MyProject.Forms.formMain.TextBox1.Text = arrSettings[0];
+                My.MyProject.Forms.formMain.CheckBox1.CheckState = (CheckState)Conversions.ToInteger(arrSettings[1]);
+                My.MyProject.Forms.formMain.CheckBox2.CheckState = (CheckState)Conversions.ToInteger(arrSettings[2]);
             } catch (System.Exception ex) {
                 // Every load error is swallowed, so a missing file on first run leaves the form
                 // defaults.
@@ -47,7 +39,7 @@ namespace YAYU.config {
                 System.IO.StreamWriter Writer = new System.IO.StreamWriter(Stream);
                 // A line break typed into TextBox1 shifts the later lines, so the next load reads
                 // the wrong values.
-                Writer.Write((((My.MyProject.Forms.formMain.TextBox1.Text + "\r\n") + Conversions.ToString((int)My.MyProject.Forms.formMain.CheckBox1.CheckState)) + "\r\n") + Conversions.ToString((int)My.MyProject.Forms.formMain.CheckBox2.CheckState));
+                Writer.Write(My.MyProject.Forms.formMain.TextBox1.Text + "\r\n" + Conversions.ToString((int)My.MyProject.Forms.formMain.CheckBox1.CheckState) + "\r\n" + Conversions.ToString((int)My.MyProject.Forms.formMain.CheckBox2.CheckState));
                 Writer.Close();
             } catch (System.Exception ex) {
                 ProjectData.SetProjectError(ex);
