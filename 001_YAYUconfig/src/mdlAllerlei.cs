@@ -26,11 +26,9 @@ namespace YAYU.config {
                 My.MyProject.Forms.formMain.TextBox1.Text = arrSettings[0];
                 My.MyProject.Forms.formMain.CheckBox1.CheckState = (CheckState)Conversions.ToInteger(arrSettings[1]);
                 My.MyProject.Forms.formMain.CheckBox2.CheckState = (CheckState)Conversions.ToInteger(arrSettings[2]);
-            } catch (System.Exception ex) {
+            } catch (System.Exception) {
                 // Every load error is swallowed, so a missing file on first run leaves the form
                 // defaults.
-                ProjectData.SetProjectError(ex);
-                ProjectData.ClearProjectError();
             }
         }
         public static void SaveSettings() {
@@ -41,10 +39,8 @@ namespace YAYU.config {
                 // the wrong values.
                 Writer.Write(My.MyProject.Forms.formMain.TextBox1.Text + "\r\n" + Conversions.ToString((int)My.MyProject.Forms.formMain.CheckBox1.CheckState) + "\r\n" + Conversions.ToString((int)My.MyProject.Forms.formMain.CheckBox2.CheckState));
                 Writer.Close();
-            } catch (System.Exception ex) {
-                ProjectData.SetProjectError(ex);
+            } catch (System.Exception) {
                 Interaction.MsgBox("Fehler beim Speichern", MsgBoxStyle.OkOnly, null);
-                ProjectData.ClearProjectError();
             }
         }
     }

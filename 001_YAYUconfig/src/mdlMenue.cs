@@ -23,10 +23,8 @@ namespace YAYU.config {
                 ShellKey.Close();
                 ExtensionKey.Close();
                 result = true;
-            } catch (System.Exception ex) {
-                ProjectData.SetProjectError(ex);
+            } catch (System.Exception) {
                 result = false;
-                ProjectData.ClearProjectError();
             }
             return result;
         }
@@ -41,10 +39,8 @@ namespace YAYU.config {
                 ShellKey = ExtensionKey.OpenSubKey("Shell", true);
                 ShellKey.DeleteSubKeyTree(text);
                 result = true;
-            } catch (System.Exception ex) {
-                ProjectData.SetProjectError(ex);
+            } catch (System.Exception) {
                 result = false;
-                ProjectData.ClearProjectError();
             } finally {
                 ShellKey?.Close();
                 ExtensionKey?.Close();
