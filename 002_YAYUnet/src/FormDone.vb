@@ -5,14 +5,13 @@ Public Class FormDone
     ''' </summary>
     Public Sub SetStatus(ByVal Status As Boolean)
 
-        Dim OK As Boolean = True
         If Status = False Then
             ' NOT OK
             Me.PicStatusIcon.Image = My.Resources.notok
             Me.lblTitle.Text = "Upload fehlgeschlagen"
             pnlOK.Visible = False
             pnlNOTOK.Visible = True
-        ElseIf Status = OK Then
+        ElseIf Status = True Then
             ' OK
             Me.PicStatusIcon.Image = My.Resources.ok
             Me.lblTitle.Text = "Upload erfolgreich"
